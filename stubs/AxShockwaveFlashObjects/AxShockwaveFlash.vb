@@ -1,0 +1,35 @@
+' Stand-in for the Flash player ActiveX control (a renderer, not rebuilt here: there is no COM
+' under Mono). It is a plain control with only what Form1 uses; it plays nothing, and shows the
+' address of the movie that would play as its text.
+Namespace AxShockwaveFlashObjects
+    Public Class AxShockwaveFlash
+        Inherits Control
+        Implements ISupportInitialize
+
+        Private movieAddress As String
+
+        Public Property OcxState As AxHost.State
+
+        Public Property Movie As String
+            Get
+                Return movieAddress
+            End Get
+            Set(value As String)
+                movieAddress = value
+                Text = value
+                Invalidate()
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor)
+        End Sub
+    End Class
+End Namespace
