@@ -29,7 +29,7 @@ Namespace AxShockwaveFlashObjects
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
-            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor)
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.NoPrefix Or TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
         End Sub
     End Class
 End Namespace
