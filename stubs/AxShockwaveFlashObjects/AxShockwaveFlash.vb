@@ -6,16 +6,13 @@ Namespace AxShockwaveFlashObjects
         Inherits Control
         Implements ISupportInitialize
 
-        Private movieAddress As String
-
         Public Property OcxState As AxHost.State
 
         Public Property Movie As String
             Get
-                Return movieAddress
+                Return Text
             End Get
             Set(value As String)
-                movieAddress = value
                 Text = value
                 Invalidate()
             End Set
