@@ -59,9 +59,9 @@ Public Class Form1
                 FinishProgress.Increment(5)
                 Killing.Text = "Killing process..."
                 FinishProgress.Increment(5)
-                ' Shell returns without waiting for taskkill to finish. The /f switch forces the
-                ' client to end.
-                Shell("taskkill /f /im ""GameRanger.exe""", AppWinStyle.MinimizedFocus)
+                ' Shell waits for taskkill to finish, so it cannot end the client started below.
+                ' The /f switch forces the client to end.
+                Shell("taskkill /f /im ""GameRanger.exe""", AppWinStyle.MinimizedFocus, True)
                 FinishProgress.Increment(5)
                 Killed.Text = "Process Killed"
                 FinishProgress.Increment(5)

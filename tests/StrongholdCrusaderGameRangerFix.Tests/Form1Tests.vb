@@ -25,6 +25,7 @@ Public Class Form1Tests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         form.Dispose()
+        Environment.SetEnvironmentVariable("PATH", Environment.GetEnvironmentVariable("PATH").Replace(workFolder & ":", ""))
         For Each pid In Clients()
             Process.GetProcessById(pid).Kill()
         Next
@@ -58,6 +59,7 @@ Public Class Form1Tests
             Dim pid As Integer
             Try
                 If Integer.TryParse(IO.Path.GetFileName(folder), pid) AndAlso
+                    IO.File.ReadAllText(folder & "/comm") = "GameRanger.exe" & vbLf AndAlso
                     IO.File.ReadAllText(folder & "/cmdline").Contains("/" & user & "/") Then found.Add(pid)
             Catch ex As IO.IOException
             End Try
@@ -87,19 +89,22 @@ Public Class Form1Tests
         End Using
     End Sub
 
-    ' Shell does not wait for taskkill, which may also end the client started right after it;
-    ' so the clients are counted once taskkill is done, and again after Timer1's second.
     <Theory>
     <InlineData(True, 1)>
     <InlineData(False, 0)>
     Public Sub StartOnWindows7DeletesRadcacheAndRestartsClient(startAgain As Boolean, laterStarts As Integer)
         Dim radcache = MakeRadcache()
         InstallClient()
+        StartClient()
+        Dim running = Clients()
+        ' Windows' taskkill takes a moment to start: a slower one on PATH shows whether Start waits.
+        IO.File.WriteAllText("taskkill", "#!/bin/sh" & vbLf & "sleep 0.3" & vbLf & "exec " & stubs & "/taskkill ""$@""" & vbLf)
+        Process.Start("chmod", "+x taskkill").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", workFolder & ":" & Environment.GetEnvironmentVariable("PATH"))
         form.CheckBox2.Checked = startAgain
         form.Button1.PerformClick()
-        Pump(300)
-        Dim clientsAfterKill = Clients().Count
-        Pump(1200)
+        Dim restarted = Clients()
+        Pump(1500)
         Assert.False(IO.Directory.Exists(radcache))
         Assert.Equal("Radcache found. Will delete.", form.FoundFile.Text)
         Assert.Equal("Succesfully Deleted", form.Deleted.Text)
@@ -107,7 +112,9 @@ Public Class Form1Tests
         Assert.StartsWith("Try playing game now.", form.Done.Text)
         Assert.Equal(100, form.FinishProgress.Value)
         Assert.True(form.Button4.Enabled)
-        Assert.Equal(clientsAfterKill + laterStarts, Clients().Count)
+        Assert.Single(restarted)
+        Assert.DoesNotContain(running(0), restarted)
+        Assert.Equal(1 + laterStarts, Clients().Count)
     End Sub
 
     <Fact>
