@@ -45,8 +45,11 @@ Public Class Form1
             Deleting.Text = "Deleting... Click on Yes"
             FinishProgress.Increment(5)
             ' The folder goes to the Recycle Bin, so it can be restored. The existence check below
-            ' decides success, not this call.
-            My.Computer.FileSystem.DeleteDirectory(Realpath, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+            ' decides success, not this call, which throws when the running client holds a file.
+            Try
+                My.Computer.FileSystem.DeleteDirectory(Realpath, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+            Catch ex As Exception
+            End Try
             FinishProgress.Increment(5)
             ' The client is killed and restarted only when the folder is really gone. On failure
             ' the bar stays at 40.
@@ -120,9 +123,13 @@ Public Class Form1
     Private Sub deleteagain_Tick(sender As Object, e As EventArgs) Handles deleteagain.Tick
         ' Realpath is set, because Button4, which enables this timer, is only enabled after a
         ' successful delete. With an Interval of 1 ms, this checks on nearly every pass of the
-        ' message loop.
+        ' message loop. While the running client holds a file, the delete throws and the next tick
+        ' tries again.
         If My.Computer.FileSystem.DirectoryExists(Realpath) Then
-            My.Computer.FileSystem.DeleteDirectory(Realpath, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+            Try
+                My.Computer.FileSystem.DeleteDirectory(Realpath, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+            Catch ex As Exception
+            End Try
         End If
     End Sub
 

@@ -26,6 +26,7 @@ Public Class Form1Tests
     Public Sub Dispose() Implements IDisposable.Dispose
         form.Dispose()
         Environment.SetEnvironmentVariable("PATH", Environment.GetEnvironmentVariable("PATH").Replace(workFolder & ":", ""))
+        Process.Start("chattr", "-R -i " & workFolder).WaitForExit()
         For Each pid In Clients()
             Process.GetProcessById(pid).Kill()
         Next
@@ -44,6 +45,12 @@ Public Class Form1Tests
         IO.Directory.CreateDirectory(radcache)
         Return radcache
     End Function
+
+    ' Puts a file in the folder that cannot be deleted, as the running client holds it on Windows.
+    Private Sub Hold(radcache As String)
+        IO.File.WriteAllText(radcache & "/held", "")
+        Process.Start("chattr", "+i """ & radcache & "/held""").WaitForExit()
+    End Sub
 
     ' Installs the client stand-in where Process.Start finds the program's path under Mono.
     Private Sub InstallClient(Optional home As String = "/Users/{0}/AppData/Roaming")
@@ -118,6 +125,21 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub StartReportsRadcacheThatCannotBeDeleted()
+        Dim radcache = MakeRadcache()
+        Hold(radcache)
+        InstallClient()
+        StartClient()
+        Dim running = Clients()
+        form.Button1.PerformClick()
+        Pump(300)
+        Assert.True(IO.Directory.Exists(radcache))
+        Assert.StartsWith("Error. Folder could not be deleted.", form.Deleted.Text)
+        Assert.Equal(40, form.FinishProgress.Value)
+        Assert.Equal(running, Clients())
+    End Sub
+
+    <Fact>
     Public Sub StartOnWindowsXPUsesDocumentsAndSettings()
         Dim radcache = MakeRadcache("C:\Documents and Settings\{0}\Application Data")
         InstallClient("/Documents and Settings/{0}/Application Data")
@@ -181,6 +203,12 @@ Public Class Form1Tests
         form.Button4.PerformClick()
         Assert.Equal("Don't Delete RadCache when created", form.Button4.Text)
         Dim radcache = MakeRadcache()
+        Pump(300)
+        Assert.False(IO.Directory.Exists(radcache))
+        Hold(MakeRadcache())
+        Pump(300)
+        Assert.True(IO.Directory.Exists(radcache))
+        Process.Start("chattr", "-R -i " & workFolder).WaitForExit()
         Pump(300)
         Assert.False(IO.Directory.Exists(radcache))
         form.Button4.PerformClick()
