@@ -22,6 +22,7 @@ Public Class Form1
         Killed.Text = "Text will show here after the program is started."
         Done.Text = "Text will show here after the program is started."
         Reset = 0
+        FinishProgress.Value = Reset
         runit.Text = ""
         If win7.Checked = True Then
             Realpath = "C:\Users\" + TextBoxUser.Text + "\AppData\Roaming\GameRanger\GameRanger Prefs\Radcache"
@@ -86,7 +87,7 @@ Public Class Form1
             End If
         Else
             FoundFile.Text = "Radcache not found. Error."
-            ' Reset is always 0, and this is the only place the bar goes back down.
+            ' Reset is always 0, so the bar is empty again, as at the start of this click.
             FinishProgress.Value = Reset
         End If
 
