@@ -105,13 +105,14 @@ Public Class Form1Tests
         StartClient()
         Dim running = Clients()
         ' Windows' taskkill takes a moment to start: a slower one on PATH shows whether Start waits.
-        IO.File.WriteAllText("taskkill", "#!/bin/sh" & vbLf & "sleep 0.3" & vbLf & "exec " & stubs & "/taskkill ""$@""" & vbLf)
+        IO.File.WriteAllText("taskkill", "#!/bin/sh" & vbLf & "sleep 0.5" & vbLf & "exec " & stubs & "/taskkill ""$@""" & vbLf)
         Process.Start("chmod", "+x taskkill").WaitForExit()
         Environment.SetEnvironmentVariable("PATH", workFolder & ":" & Environment.GetEnvironmentVariable("PATH"))
         form.CheckBox2.Checked = startAgain
         form.Button1.PerformClick()
+        Pump(200)
         Dim restarted = Clients()
-        Pump(1500)
+        Pump(1300)
         Assert.False(IO.Directory.Exists(radcache))
         Assert.Equal("Radcache found. Will delete.", form.FoundFile.Text)
         Assert.Equal("Succesfully Deleted", form.Deleted.Text)
