@@ -26,7 +26,7 @@ Public Class Form1Tests
     Public Sub Dispose() Implements IDisposable.Dispose
         form.Dispose()
         Environment.SetEnvironmentVariable("PATH", Environment.GetEnvironmentVariable("PATH").Replace(workFolder & ":", ""))
-        Process.Start("chattr", "-R -i " & workFolder).WaitForExit()
+        Release()
         For Each pid In Clients()
             Process.GetProcessById(pid).Kill()
         Next
@@ -50,6 +50,11 @@ Public Class Form1Tests
     Private Sub Hold(radcache As String)
         IO.File.WriteAllText(radcache & "/held", "")
         Process.Start("chattr", "+i """ & radcache & "/held""").WaitForExit()
+    End Sub
+
+    ' Lets go of every file that Hold put in the working folder.
+    Private Sub Release()
+        Process.Start("chattr", "-R -i " & workFolder).WaitForExit()
     End Sub
 
     ' Installs the client stand-in where Process.Start finds the program's path under Mono.
@@ -209,7 +214,7 @@ Public Class Form1Tests
         Hold(MakeRadcache())
         Pump(300)
         Assert.True(IO.Directory.Exists(radcache))
-        Process.Start("chattr", "-R -i " & workFolder).WaitForExit()
+        Release()
         Pump(300)
         Assert.False(IO.Directory.Exists(radcache))
         form.Button4.PerformClick()
